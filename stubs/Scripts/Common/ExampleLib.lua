@@ -1,0 +1,2 @@
+-- A sample library, listed on the "Libs" tab.
+ExampleLib = {}

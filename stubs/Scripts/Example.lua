@@ -1,0 +1,2 @@
+-- A sample custom script.
+print("example script loaded")
