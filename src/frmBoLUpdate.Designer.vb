@@ -38,6 +38,7 @@ Partial Class frmBoLUpdate
         Me.CheckAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HideAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BackupsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StartBoLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.dgvCBname = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgvIMGStatus = New System.Windows.Forms.DataGridViewImageColumn()
         Me.dgvBTNUpdate = New System.Windows.Forms.DataGridViewButtonColumn()
@@ -197,7 +198,7 @@ Partial Class frmBoLUpdate
         Me.MenuStrip1.BackColor = System.Drawing.SystemColors.ControlLight
         Me.MenuStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
         Me.MenuStrip1.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FdgToolStripMenuItem, Me.CheckAllToolStripMenuItem, Me.HideAllToolStripMenuItem, Me.BackupsToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FdgToolStripMenuItem, Me.CheckAllToolStripMenuItem, Me.HideAllToolStripMenuItem, Me.BackupsToolStripMenuItem, Me.StartBoLToolStripMenuItem})
         Me.MenuStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
@@ -240,6 +241,12 @@ Partial Class frmBoLUpdate
         Me.BackupsToolStripMenuItem.Text = "Backups"
         Me.BackupsToolStripMenuItem.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.BackupsToolStripMenuItem.ToolTipText = "Backups"
+        '
+        'StartBoLToolStripMenuItem
+        '
+        Me.StartBoLToolStripMenuItem.Name = "StartBoLToolStripMenuItem"
+        Me.StartBoLToolStripMenuItem.Size = New System.Drawing.Size(66, 43)
+        Me.StartBoLToolStripMenuItem.Text = "Start BoL"
         '
         'dgvCBname
         '
@@ -450,6 +457,7 @@ Partial Class frmBoLUpdate
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents dgv3 As System.Windows.Forms.DataGridView
     Friend WithEvents BackupsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StartBoLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CheckAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HideAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FdgToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

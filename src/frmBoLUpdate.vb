@@ -424,7 +424,7 @@ Public Class frmBoLUpdate
         dgv2.Sort(dgv2.Columns(3), System.ComponentModel.ListSortDirection.Descending)
         dgv3.Sort(dgv3.Columns(3), System.ComponentModel.ListSortDirection.Descending)
     End Sub
-    Private Sub StartBoLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StartBoLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartBoLToolStripMenuItem.Click
         System.Diagnostics.Process.Start(Application.StartupPath & "\BoL Studio.exe")
         End
     End Sub

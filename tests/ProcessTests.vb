@@ -39,10 +39,15 @@ Public Class ProcessTests
         Using updater = StartUpdater()
             Dim box = Xdotool("search --sync --name ^Error$")
             Xdotool("windowfocus " & box & " key Return")
-            Dim ended = updater.WaitForExit(20000)
-            If Not ended Then updater.Kill()
-            Return ended
+            Return Ended(updater)
         End Using
+    End Function
+
+    ' Waits for the updater to end, and ends it where it doesn't.
+    Private Shared Function Ended(ByVal updater As Process) As Boolean
+        If updater.WaitForExit(20000) Then Return True
+        updater.Kill()
+        Return False
     End Function
 
     <Fact>
@@ -53,5 +58,21 @@ Public Class ProcessTests
         Layout.Reset()
         Directory.Delete(Path.Combine(Layout.Folder, "Scripts"), True)
         Assert.True(EndsAfterItsError())
+    End Sub
+
+    <Fact>
+    Public Sub StartBoLStartsTheHostProgramAndEnds()
+        ' Where the form lays the item out; unshown, it opens no window of this process.
+        Dim target As Drawing.Rectangle
+        Using unshown As New frmBoLUpdate()
+            target = unshown.MainMenuStrip.Items("StartBoLToolStripMenuItem").Bounds
+        End Using
+        Using updater = StartUpdater()
+            Dim window = Xdotool("search --sync --name ""^Script Updater$""")
+            Xdotool("mousemove --window " & window & " " & (target.X + target.Width \ 2) & " " & (target.Y + target.Height \ 2) & " click 1")
+
+            Assert.True(Ended(updater))
+            Assert.Contains("host program stand-in started", updater.StandardOutput.ReadToEnd())
+        End Using
     End Sub
 End Class
