@@ -103,12 +103,14 @@ Public Class FormTests
         grid.EndEdit()
     End Sub
 
+    Private Shared ReadOnly SettingsType As Type = GetType(frmBoLUpdate).Assembly.GetType("BoLUpdater.My.MySettings")
+
     Private Shared Function NewSettings() As Object
-        Return Activator.CreateInstance(GetType(frmBoLUpdate).Assembly.GetType("BoLUpdater.My.MySettings"), True)
+        Return Activator.CreateInstance(SettingsType, True)
     End Function
 
     Private Shared Sub SetShowAll(ByVal value As Boolean)
-        Dim settings As Object = GetType(frmBoLUpdate).Assembly.GetType("BoLUpdater.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim settings As Object = SettingsType.GetProperty("Default").GetValue(Nothing)
         settings.ShowAll = value
     End Sub
 
