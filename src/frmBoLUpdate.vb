@@ -109,8 +109,8 @@ Public Class frmBoLUpdate
         Dim hash As String = ""
 
         If inUrl.Contains("UPDATEURL=") Then
-            url = inUrl.Split(",")(0).Split("=")(1)
-            hash = inUrl.Split(",")(1).Split("=")(1)
+            url = Split(inUrl.Substring(0, inUrl.LastIndexOf(",")), "=", 2)(1)
+            hash = inUrl.Substring(inUrl.LastIndexOf(",") + 1).Split("=")(1)
         End If
 
         Select Case i
@@ -227,7 +227,7 @@ Public Class frmBoLUpdate
 
                 Url = ""
                 If UrlAndHash.Contains("UPDATEURL=") Then
-                    Url = UrlAndHash.Split(",")(1).Split("=")(1)
+                    Url = UrlAndHash.Substring(UrlAndHash.LastIndexOf(",") + 1).Split("=")(1)
                 End If
 
                 sender.Rows(e.RowIndex).Cells(4).Value = Url

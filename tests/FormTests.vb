@@ -119,7 +119,7 @@ Public Class FormTests
         Dim custom = Script("Custom.lua", "print(1)" & vbLf)
         Script("SidasAutoCarryPlugin - Kat.lua", "print(2)" & vbLf)
         IO.File.WriteAllText(Path.Combine(Layout.Folder, "Scripts", "Common", "Lib.lua"), "lib = {}" & vbLf)
-        Script("Tracked.lua", "print(3)", Url & "Tracked.lua")
+        Script("Tracked.lua", "print(3)", Url & "Tracked.lua?a=1,b=2")
 
         Dim f = Open()
 
@@ -128,7 +128,7 @@ Public Class FormTests
         Assert.Equal("Lib", Grid(f, "dgv3").Rows(0).Cells(0).Value)
         Dim lines = IO.File.ReadAllLines(custom)
         Assert.Equal({"print(1)", "", "", "--UPDATEURL=", "--HASH=" & Md5("print(1)" & vbLf)}, lines)
-        Assert.Equal(Url & "Tracked.lua", Row(Grid(f, "dgv1"), "Tracked").Cells(3).Value)
+        Assert.Equal(Url & "Tracked.lua?a=1,b=2", Row(Grid(f, "dgv1"), "Tracked").Cells(3).Value)
         Assert.Equal(Md5("print(3)"), Row(Grid(f, "dgv1"), "Tracked").Cells(4).Value)
     End Sub
 
@@ -221,7 +221,7 @@ Public Class FormTests
     <Fact>
     Public Sub UpdateBacksUpAndReplacesTheScript()
         Pages("Custom.lua") = "print(2)"
-        Dim custom = Script("Custom.lua", "print(1)", Url & "Custom.lua")
+        Dim custom = Script("Custom.lua", "print(1)", Url & "Custom.lua?a=1,b=2")
         Dim old = IO.File.ReadAllText(custom)
         Dim f = Open()
         Dim grid1 = Grid(f, "dgv1")
