@@ -237,6 +237,8 @@ Public Class frmBoLUpdate
                 sender.Rows(e.RowIndex).Tag = False
 
             End If
+        Catch ex As Exception When TypeOf ex Is IOException Or TypeOf ex Is UnauthorizedAccessException
+            Messageb0x(ex.Message, MsgBoxStyle.Information, "Error")
         Catch ex As Exception
         End Try
         UpdateTab(sender)
