@@ -209,7 +209,6 @@ Public Class frmBoLUpdate
             Dim oldScript As String = sender.Rows(e.RowIndex).Cells(5).Value.ToString
             Dim backUp As String = path & "\BoL\Updater\BackUps\" & sender.Rows(e.RowIndex).Cells(0).Value.ToString & ".lua.bak"
             Dim UrlAndHash As String
-            Dim Url As String
 
             If e.ColumnIndex = 0 Then
                 System.Diagnostics.Process.Start(sender.Rows(e.RowIndex).Cells(5).Value.ToString)
@@ -225,12 +224,11 @@ Public Class frmBoLUpdate
 
                 Dim hash As String = ""
 
-                Url = ""
                 If UrlAndHash.Contains("UPDATEURL=") Then
-                    Url = UrlAndHash.Substring(UrlAndHash.LastIndexOf(",") + 1).Split("=")(1)
+                    hash = UrlAndHash.Substring(UrlAndHash.LastIndexOf(",") + 1).Split("=")(1)
                 End If
 
-                sender.Rows(e.RowIndex).Cells(4).Value = Url
+                sender.Rows(e.RowIndex).Cells(4).Value = hash
                 sender.Rows(e.RowIndex).Cells(1).Value = ImageList.Images.Item(1)
                 sender.Rows(e.RowIndex).Cells(1).ToolTipText = "Up To Date"
                 sender.Rows(e.RowIndex).Cells(2).ToolTipText = "No Update Needed"
@@ -249,8 +247,8 @@ Public Class frmBoLUpdate
     Private Sub CheckUpdate(ByVal dgvi As Object, Optional ByVal Row As Integer = 1, Optional ByVal CheckAll As Boolean = False)
 
         Dim path As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-        Dim updatedScript As String
-        Dim UrlAndHash As String
+        Dim updatedHash As String
+        Dim page As String
         Dim file() As String
         ReDim file(2)
         Dim writer2 As StreamWriter
@@ -268,21 +266,21 @@ Public Class frmBoLUpdate
             For i As Object = 0 To dgvi.Rows.Count - 1 Step 1
                 If dgvi.Rows(i).Cells(3).Value.ToString > "" Then
 
-                    UrlAndHash = GetPage(dgvi.Rows(i).Cells(3).Value.ToString)
+                    page = GetPage(dgvi.Rows(i).Cells(3).Value.ToString)
 
-                    If UrlAndHash > "" Then
+                    If page > "" Then
 
                         Using writer As New StreamWriter(path & "\BoL\Updater\" & dgvi.Rows(i).Cells(0).Value.ToString & ".lua", False)
-                            writer.Write(UrlAndHash)
+                            writer.Write(page)
                         End Using
 
-                        updatedScript = FileHash(path & "\BoL\Updater\" & dgvi.Rows(i).Cells(0).Value.ToString & ".lua")
+                        updatedHash = FileHash(path & "\BoL\Updater\" & dgvi.Rows(i).Cells(0).Value.ToString & ".lua")
 
-                        If updatedScript <> dgvi.Rows(i).Cells(4).Value.ToString Then
+                        If updatedHash <> dgvi.Rows(i).Cells(4).Value.ToString Then
 
                             file(0) = vbNewLine
                             file(1) = "--UPDATEURL=" & dgvi.Rows(i).Cells(3).Value.ToString
-                            file(2) = "--HASH=" & updatedScript
+                            file(2) = "--HASH=" & updatedHash
 
                             writer2 = New System.IO.StreamWriter(path & "\BoL\Updater\" & dgvi.Rows(i).Cells(0).Value.ToString & ".lua", True)
                             For i2 = 0 To 2
@@ -324,21 +322,21 @@ Public Class frmBoLUpdate
         Else
             If dgvi.Rows(Row).Cells(3).Value > "" Then
 
-                UrlAndHash = GetPage(dgvi.Rows(Row).Cells(3).Value.ToString)
+                page = GetPage(dgvi.Rows(Row).Cells(3).Value.ToString)
 
-                If UrlAndHash > "" Then
+                If page > "" Then
 
                     Using writer As New StreamWriter(path & "\BoL\Updater\" & dgvi.Rows(Row).Cells(0).Value.ToString & ".lua", False)
-                        writer.Write(UrlAndHash)
+                        writer.Write(page)
                     End Using
 
-                    updatedScript = FileHash(path & "\BoL\Updater\" & dgvi.Rows(Row).Cells(0).Value.ToString & ".lua")
+                    updatedHash = FileHash(path & "\BoL\Updater\" & dgvi.Rows(Row).Cells(0).Value.ToString & ".lua")
 
-                    If updatedScript <> dgvi.Rows(Row).Cells(4).Value.ToString Then
+                    If updatedHash <> dgvi.Rows(Row).Cells(4).Value.ToString Then
 
                         file(0) = vbNewLine
                         file(1) = "--UPDATEURL=" & dgvi.Rows(Row).Cells(3).Value.ToString
-                        file(2) = "--HASH=" & updatedScript
+                        file(2) = "--HASH=" & updatedHash
 
                         writer3 = New System.IO.StreamWriter(path & "\BoL\Updater\" & dgvi.Rows(Row).Cells(0).Value.ToString & ".lua", True)
                         For i2 = 0 To 2
