@@ -169,7 +169,6 @@ Public Class frmBoLUpdate
     Private Sub UrlEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         If e.ColumnIndex = 3 Then
             Dim lines() As String
-            Dim Url As String = ""
             lines = File.ReadAllLines(sender.Rows(e.RowIndex).Cells(5).Value.ToString())
             Using writer As New System.IO.StreamWriter(sender.Rows(e.RowIndex).Cells(5).Value.ToString(), False)
                 For i As Integer = 0 To lines.Length - 3
@@ -183,7 +182,7 @@ Public Class frmBoLUpdate
                     Else
                         writer.WriteLine("--UPDATEURL=" & sender.Rows(e.RowIndex).Cells(3).Value.ToString)
                     End If
-                Catch vvv As Exception
+                Catch ex As Exception
                     writer.WriteLine("--UPDATEURL=")
                     sender.Rows(e.RowIndex).Cells(3).Value = ""
                 End Try
