@@ -262,7 +262,7 @@ Public Class frmBoLUpdate
         End If
 
         If CheckAll = True Then
-            For i As Object = 0 To dgvi.Rows.Count - 1 Step 1
+            For i As Integer = 0 To dgvi.Rows.Count - 1 Step 1
                 If dgvi.Rows(i).Cells(3).Value.ToString > "" Then
 
                     page = GetPage(dgvi.Rows(i).Cells(3).Value.ToString)
@@ -375,7 +375,7 @@ Public Class frmBoLUpdate
     End Sub
     Private Sub UpdateTab(ByVal dgv As Object)
 
-        For i As Object = 0 To dgv.RowCount - 1 Step 1
+        For i As Integer = 0 To dgv.RowCount - 1 Step 1
             If dgv.Rows(i).Tag = True Then
                 Select Case dgv.Name
                     Case "dgv1"
