@@ -34,7 +34,7 @@ Partial Class frmBoLUpdate
         Me.TabPage3 = New System.Windows.Forms.TabPage()
         Me.dgv3 = New System.Windows.Forms.DataGridView()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.FdgToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CheckAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HideAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BackupsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -198,7 +198,7 @@ Partial Class frmBoLUpdate
         Me.MenuStrip1.BackColor = System.Drawing.SystemColors.ControlLight
         Me.MenuStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
         Me.MenuStrip1.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FdgToolStripMenuItem, Me.CheckAllToolStripMenuItem, Me.HideAllToolStripMenuItem, Me.BackupsToolStripMenuItem, Me.StartBoLToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SettingsToolStripMenuItem, Me.CheckAllToolStripMenuItem, Me.HideAllToolStripMenuItem, Me.BackupsToolStripMenuItem, Me.StartBoLToolStripMenuItem})
         Me.MenuStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
@@ -207,13 +207,13 @@ Partial Class frmBoLUpdate
         Me.MenuStrip1.TabIndex = 1
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'FdgToolStripMenuItem
+        'SettingsToolStripMenuItem
         '
-        Me.FdgToolStripMenuItem.Image = CType(resources.GetObject("FdgToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.FdgToolStripMenuItem.Name = "FdgToolStripMenuItem"
-        Me.FdgToolStripMenuItem.Size = New System.Drawing.Size(61, 43)
-        Me.FdgToolStripMenuItem.Text = "Settings"
-        Me.FdgToolStripMenuItem.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.SettingsToolStripMenuItem.Image = CType(resources.GetObject("SettingsToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.SettingsToolStripMenuItem.Name = "SettingsToolStripMenuItem"
+        Me.SettingsToolStripMenuItem.Size = New System.Drawing.Size(61, 43)
+        Me.SettingsToolStripMenuItem.Text = "Settings"
+        Me.SettingsToolStripMenuItem.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'CheckAllToolStripMenuItem
         '
@@ -460,7 +460,7 @@ Partial Class frmBoLUpdate
     Friend WithEvents StartBoLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CheckAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HideAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FdgToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents dgvCBname As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dgvIMGStatus As System.Windows.Forms.DataGridViewImageColumn
