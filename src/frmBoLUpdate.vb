@@ -44,7 +44,7 @@ Public Class frmBoLUpdate
                 If Directory.Exists(ComFolder) Then
                     GetFileNames(ComFolder, True)
                 Else
-                    Messageb0x("Application was unable to find folder ""Common""", MsgBoxStyle.Critical, "Error")
+                    ShowMessage("Application was unable to find folder ""Common""", MsgBoxStyle.Critical, "Error")
                 End If
             Else
                 If Directory.Exists(ScriptFolder) Then
@@ -52,15 +52,15 @@ Public Class frmBoLUpdate
                     If Directory.Exists(ComFolder) Then
                         GetFileNames(ComFolder, True)
                     Else
-                        Messageb0x("Application was unable to find folder ""Common""", MsgBoxStyle.Critical, "Error")
+                        ShowMessage("Application was unable to find folder ""Common""", MsgBoxStyle.Critical, "Error")
                     End If
                 Else
-                    Messageb0x("Application was unable to find folder ""Scripts""", MsgBoxStyle.Critical, "Error")
+                    ShowMessage("Application was unable to find folder ""Scripts""", MsgBoxStyle.Critical, "Error")
                     End
                 End If
             End If
         Else
-            Messageb0x("Application was unable to find file ""Bol Studio.exe""", MsgBoxStyle.Critical, "Error")
+            ShowMessage("Application was unable to find file ""Bol Studio.exe""", MsgBoxStyle.Critical, "Error")
             End
         End If
     End Sub
@@ -99,7 +99,7 @@ Public Class frmBoLUpdate
                 End If
             Next
         Catch ex As Exception
-            Messageb0x(ex.Message, MsgBoxStyle.Information, "Error")
+            ShowMessage(ex.Message, MsgBoxStyle.Information, "Error")
         End Try
     End Sub
     Private Sub AddGridView(ByVal scriptName As String, ByVal path As String, ByVal i As Integer)
@@ -176,7 +176,7 @@ Public Class frmBoLUpdate
                 Next
                 Try
                     If sender.Rows(e.RowIndex).Cells(3).Value.ToString.Contains("pastebin") Then
-                        Messageb0x("Pastebin is not a supported website!", MsgBoxStyle.Information, "Error")
+                        ShowMessage("Pastebin is not a supported website!", MsgBoxStyle.Information, "Error")
                         writer.WriteLine("--UPDATEURL=")
                         sender.Rows(e.RowIndex).Cells(3).Value = ""
                     Else
@@ -235,7 +235,7 @@ Public Class frmBoLUpdate
 
             End If
         Catch ex As Exception When TypeOf ex Is IOException Or TypeOf ex Is UnauthorizedAccessException
-            Messageb0x(ex.Message, MsgBoxStyle.Information, "Error")
+            ShowMessage(ex.Message, MsgBoxStyle.Information, "Error")
         Catch ex As Exception
         End Try
         UpdateTab(sender)
@@ -401,7 +401,7 @@ Public Class frmBoLUpdate
         Next i
 
     End Sub
-    Private Sub Messageb0x(ByVal Message As String, Optional ByVal Button As MsgBoxStyle = MsgBoxStyle.Information, Optional ByVal Title As String = "Error")
+    Private Sub ShowMessage(ByVal Message As String, Optional ByVal Button As MsgBoxStyle = MsgBoxStyle.Information, Optional ByVal Title As String = "Error")
         MsgBox(Message, Button, Title)
     End Sub
     Private Sub BackupsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupsToolStripMenuItem.Click
