@@ -13,7 +13,7 @@ Public Class frmBoLUpdate
             HideAllToolStripMenuItem.Text = "Hide"
         End If
 
-        runTime()
+        FindScripts()
 
         CheckUpdate(dgv1, , True)
         CheckUpdate(dgv2, , True)
@@ -29,7 +29,7 @@ Public Class frmBoLUpdate
         dgv2.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
         dgv3.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
     End Sub
-    Private Sub runTime()
+    Private Sub FindScripts()
         Dim ScriptFolder, ComFolder, Path, ScriptManagerF As String
 
         'try to find autocarry
